@@ -83,7 +83,7 @@ Partial Public Class registro
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents inpEmail1AldoID As Global.System.Web.UI.HtmlControls.HtmlInputGenericControl
+    Protected WithEvents inpEmail1AldoID As Global.System.Web.UI.HtmlControls.HtmlInputControl
 
     '''<summary>
     '''inpEmail2AldoID control.
@@ -92,7 +92,7 @@ Partial Public Class registro
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents inpEmail2AldoID As Global.System.Web.UI.HtmlControls.HtmlInputGenericControl
+    Protected WithEvents inpEmail2AldoID As Global.System.Web.UI.HtmlControls.HtmlInputControl
 
     '''<summary>
     '''inpTlfnoAldoID control.

@@ -74,7 +74,7 @@ Partial Public Class registro1
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents inpProvEmail1ID As Global.System.Web.UI.HtmlControls.HtmlInputGenericControl
+    Protected WithEvents inpProvEmail1ID As Global.System.Web.UI.HtmlControls.HtmlInputControl
 
     '''<summary>
     '''inpProvEmail2ID control.
@@ -83,7 +83,7 @@ Partial Public Class registro1
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents inpProvEmail2ID As Global.System.Web.UI.HtmlControls.HtmlInputGenericControl
+    Protected WithEvents inpProvEmail2ID As Global.System.Web.UI.HtmlControls.HtmlInputControl
 
     '''<summary>
     '''inpProvTlfno1ID control.

@@ -79,15 +79,15 @@ Public Class registro1
                     strProvRazonSocial = dtListadoAliado.Rows(0).Item(2).ToString
                     stProvCampo3 = dtListadoAliado.Rows(0).Item(3).ToString
 
-                    stProvRif = dtListadoAliado.Rows(0).Item(22).ToString
+                    stProvRif = dtListadoAliado.Rows(0).Item(3).ToString
 
-                    stProvCorreo1 = dtListadoAliado.Rows(0).Item(7).ToString
-                    stProvCorreo2 = dtListadoAliado.Rows(0).Item(8).ToString
+                    stProvCorreo1 = dtListadoAliado.Rows(0).Item(6).ToString
+                    stProvCorreo2 = dtListadoAliado.Rows(0).Item(7).ToString
 
-                    stProvTlfno1 = dtListadoAliado.Rows(0).Item(20).ToString
-                    stProvTlfno2 = dtListadoAliado.Rows(0).Item(21).ToString
+                    stProvTlfno1 = dtListadoAliado.Rows(0).Item(12).ToString
+                    stProvTlfno2 = dtListadoAliado.Rows(0).Item(13).ToString
 
-                    stProvDireccion = dtListadoAliado.Rows(0).Item(9).ToString
+                    stProvDireccion = dtListadoAliado.Rows(0).Item(5).ToString
 
                     inpProvNombreID.Value = stProvNombre
                     inpProvRznScialID.Value = strProvRazonSocial

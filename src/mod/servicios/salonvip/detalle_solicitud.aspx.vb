@@ -111,7 +111,7 @@ Public Class detalle_solicitud
             strSubject = "Sistema de Gestión SalónVip - Anulación de solicitud - PRUEBA"
             strMsg = "<p><span style='font-size: 12pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFont';'>Su solicitud ha sido Anulada. A continuación se muestra el detalle de la solicitud:</span></p><br /><p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>#Servicio: " + Server.HtmlEncode(_idReq) + "</span> </p><p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Fecha Anulación: " + DateTime.Today.ToString("dd/M/yyyy") + "</span> </p><p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Fecha Servicio: " + Server.HtmlEncode(strFSServ) + "</span> </p><p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Motivo: " + Server.HtmlEncode(_motivoAnula) + "</span> </p><br /><br /><h3>Pasajero(s):</h3><br /><p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Nombre: " + Server.HtmlEncode(strNomPax) + "</span> </p><p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Email: " + Server.HtmlEncode(strEmailPax) + "</span> </p>"
             strBody = strHtmlMsg + strMsg + strFoot
-            _idResponse = objRequest.EnviarCorreo(strReceiver, strSender, strCC, strBody, strSubject)
+            _idResponse = objRequest.EnviarCorreo(strSender, strEmailPax, strCC, strBody, strSubject)
 
             FillAlerts(4, "Solicitud anulada correctamente.")
         Else
