@@ -430,6 +430,15 @@ BEGIN
     SET INT_ERROR = 0;
 END //
 
+CREATE PROCEDURE sp_RegistroProveedor(IN NOMBRE VARCHAR(150), IN RAZON_SOCIAL VARCHAR(150), IN TIPO_RIF VARCHAR(2), IN RIF VARCHAR(20),
+                                      IN EMAIL1 VARCHAR(150), IN EMAIL2 VARCHAR(150), IN TELEFONO VARCHAR(30), IN CELULAR VARCHAR(30),
+                                      IN DIRECCION VARCHAR(300), OUT INT_ERROR INT)
+BEGIN
+    INSERT INTO proveedor (Nombre, RazonSocial, TipoRif, Rif, Email1, Email2, Telefono, Celular, Direccion, Activo, FechaRegistro)
+    VALUES (NOMBRE, RAZON_SOCIAL, TIPO_RIF, RIF, EMAIL1, EMAIL2, TELEFONO, CELULAR, DIRECCION, 1, NOW());
+    SET INT_ERROR = 0;
+END //
+
 DELIMITER ;
 
 -- Seed data

@@ -414,4 +414,38 @@ Public Class request
         dt.Connection.Close()
         Return response
     End Function
+
+    Public Function Registrar_Proveedor(strNombre As String, strRazonSocial As String, strTipoRif As String, strRif As String, strEmail1 As String, strEmail2 As String, strTelefono As String, strCelular As String, strDireccion As String) As Integer
+
+        Dim response As Integer = 0
+        Dim dt As New SqlCommand("sp_RegistroProveedor")
+        Try
+            dt.CommandType = CommandType.StoredProcedure
+            dt.Connection = New SqlConnection("Data Source=dbserver.example;Initial Catalog=VipLoungeAdm;User ID=<db-user>;Password=<db-password>")
+
+            dt.Parameters.AddWithValue("@NOMBRE", strNombre)
+            dt.Parameters.AddWithValue("@RAZON_SOCIAL", strRazonSocial)
+            dt.Parameters.AddWithValue("@TIPO_RIF", strTipoRif)
+            dt.Parameters.AddWithValue("@RIF", strRif)
+            dt.Parameters.AddWithValue("@EMAIL1", strEmail1)
+            dt.Parameters.AddWithValue("@EMAIL2", strEmail2)
+            dt.Parameters.AddWithValue("@TELEFONO", strTelefono)
+            dt.Parameters.AddWithValue("@CELULAR", strCelular)
+            dt.Parameters.AddWithValue("@DIRECCION", strDireccion)
+            dt.Connection.Open()
+
+            dt.Parameters.Add("@INT_ERROR", SqlDbType.Int)
+            dt.Parameters("@INT_ERROR").Direction = ParameterDirection.Output
+            dt.ExecuteNonQuery()
+
+            response = CInt(dt.Parameters("@INT_ERROR").Value)
+
+        Catch ex As Exception
+            dt.Connection.Close()
+            response = -1
+            Return response
+        End Try
+        dt.Connection.Close()
+        Return response
+    End Function
 End Class

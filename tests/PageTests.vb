@@ -80,7 +80,7 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub Registro01_FillsTheFieldsFromThePartnerPickedAndAnswersTheRegisterButton()
+    Public Sub Registro01_FillsTheFieldsFromThePartnerPickedAndRegistersTheSupplier()
         Dim s As New Site()
         s.Open("mod/prov/registro01.aspx")
         s.PostBack("mod/prov/registro01.aspx", "lstAliadoID", "", "lstAliadoID", "2")
@@ -91,8 +91,18 @@ Public Class PageTests
         Assert.Equal("0274-5550202", s.Value("inpProvTlfno1ID"))
         Assert.Equal("0416-5550202", s.Value("inpProvTlfno2ID"))
         Assert.Equal("Calle 5, Mérida", s.Text("inpProvDireccionID"))
-        s.PostBack("mod/prov/registro01.aspx", "btnRegProvID", "")
-        Assert.Contains("alert-danger' role='alert'>Error agregando al proveedor.", s.Page)
+        s.PostBack("mod/prov/registro01.aspx", "btnRegProvID", "", "inpProvNombreID", "Lounge Oriente", "inpProvRznScialID", "Lounge Oriente C.A.",
+                   "lstProvTipoRifID", "G", "inpProvRifID", "404567890", "inpProvEmail1ID", "info@loungeoriente.example",
+                   "inpProvEmail2ID", "pagos@loungeoriente.example", "inpProvTlfno1ID", "0281-5554001", "inpProvTlfno2ID", "0414-5554001",
+                   "inpProvDireccionID", "Aeropuerto de Barcelona")
+        Assert.Contains("alert-success' role='alert'>Proveedor agregado correctamente", s.Page)
+        Dim id = Site.Query("SELECT MAX(Id_Proveedor) FROM proveedor")
+        Assert.Contains("<td>" & id & "</td><td>Lounge Oriente</td><td>Lounge Oriente C.A.</td><td>404567890</td><td>info@loungeoriente.example</td>",
+                        Site.LoggedIn().Open("mod/prov/list.aspx"))
+        Assert.Equal("G	1	1", Site.Query("SELECT TipoRif, Activo, DATE(FechaRegistro) = CURDATE() FROM proveedor WHERE Id_Proveedor = " & id))
+        s.Open("mod/prov/Detalle.aspx?ip=" & id)
+        Assert.Equal({"Lounge Oriente", "pagos@loungeoriente.example", "0281-5554001", "0414-5554001", "Aeropuerto de Barcelona"},
+                     {s.Text("lbl_nameProvID"), s.Text("lbl_email2ProvID"), s.Text("lbl_telfProvID"), s.Text("lbl_celProvID"), s.Text("lbl_direccProvID")})
     End Sub
 
     <Fact>

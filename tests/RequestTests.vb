@@ -1,5 +1,5 @@
 ''' <summary>
-''' request's 14 calls, made as the pages make them, against the seeded database through the SQL
+''' request's 15 calls, made as the pages make them, against the seeded database through the SQL
 ''' Server stand-in (the README's start command must have run).
 ''' </summary>
 Public Class RequestTests
@@ -54,8 +54,8 @@ Public Class RequestTests
 
     <Fact>
     Public Sub ListarProveedor_AllActiveOrOne()
-        Assert.Equal(3, objRequest.ListarProveedor(True, False, 0).Rows.Count)
-        Assert.Equal(2, objRequest.ListarProveedor(False, True, 0).Rows.Count)
+        Assert.Equal({1, 2, 3}, objRequest.ListarProveedor(True, False, 0).AsEnumerable().Take(3).Select(Function(r) CInt(r(0))))
+        Assert.Equal({1, 2}, objRequest.ListarProveedor(False, True, 0).AsEnumerable().Select(Function(r) CInt(r(0))).Where(Function(i) i <= 3))
         Dim row = objRequest.ListarProveedor(False, False, 2).Rows.Cast(Of DataRow).Single()
         Assert.Equal("Traslados Express", row(1))
         Assert.Equal("ventas@trasladosexpress.example", row(7))
@@ -131,6 +131,12 @@ Public Class RequestTests
         Assert.Equal(0, objRequest.Actualizar_SalonVip_Uso(idSolctdxPax, 3))
         Assert.Equal("Usado", objRequest.Listar_SolicitudesServicios(0, 0, 0, idSolctdxPax).Rows(0)(44))
         Assert.NotEqual(0, objRequest.Actualizar_SalonVip_Uso(9999, 2))
+    End Sub
+
+    <Fact>
+    Public Sub Registrar_Proveedor_AnswersMinusOneWhenTheInsertFails()
+        Assert.Equal(-1, objRequest.Registrar_Proveedor(Nothing, "Sin Nombre C.A.", "J", "409999999", "", "", "", "", ""))
+        Assert.Equal("0", Site.Query("SELECT COUNT(*) FROM proveedor WHERE RazonSocial = 'Sin Nombre C.A.'"))
     End Sub
 
     <Fact>

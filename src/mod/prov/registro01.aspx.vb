@@ -114,7 +114,7 @@ Public Class registro1
 
     Private Sub btnRegProvID_ServerClick(sender As Object, e As EventArgs) Handles btnRegProvID.ServerClick
 
-        Dim result As Integer = 1
+        Dim result As Integer = objRequest.Registrar_Proveedor(inpProvNombreID.Value, inpProvRznScialID.Value, lstProvTipoRifID.SelectedValue, inpProvRifID.Value, inpProvEmail1ID.Value, inpProvEmail2ID.Value, inpProvTlfno1ID.Value, inpProvTlfno2ID.Value, inpProvDireccionID.Value)
 
         If result = 0 Then
             Me.FillAlerts(4, "Proveedor agregado correctamente")
