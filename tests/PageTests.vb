@@ -14,7 +14,9 @@ Public Class PageTests
 
     <Fact>
     Public Sub PagesThatCheckTheLogin_SendAVisitorToLogin()
-        For Each path In {"index.aspx", "mod/aliado/list_aliado.aspx", "mod/aliado/detalle.aspx?ia=1", "mod/prov/list.aspx"}
+        For Each path In {"index.aspx", "mod/aliado/list_aliado.aspx", "mod/aliado/detalle.aspx?ia=1", "mod/aliado/Aliado_Registro.aspx", "mod/prov/list.aspx",
+                          "mod/prov/Detalle.aspx?ip=1", "mod/prov/registro01.aspx", "mod/servicios/salonvip/list_solicitud.aspx", "mod/servicios/salonvip/detalle_solicitud.aspx?is=1",
+                          "mod/prov/servicios/salonvip/listado_servicios.aspx", "mod/prov/servicios/salonvip/detalle_servicio.aspx?is=1"}
             Dim s As New Site()
             s.Open(path)
             Assert.Equal("/account/login.aspx", s.Location)
@@ -56,7 +58,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub ProveedorDetalle_ShowsTheSupplierOfTheIdGiven()
-        Dim s As New Site()
+        Dim s = Site.LoggedIn()
         s.Open("mod/prov/Detalle.aspx?ip=2")
         Assert.Equal("2", s.Text("lbl_idProvID"))
         Assert.Equal("Traslados Express", s.Text("lbl_nameProvID"))
@@ -69,7 +71,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub AliadoRegistro_FillsTheFieldsFromTheSupplierPicked()
-        Dim s As New Site()
+        Dim s = Site.LoggedIn()
         s.Open("mod/aliado/Aliado_Registro.aspx")
         s.PostBack("mod/aliado/Aliado_Registro.aspx", "lstProvID", "", "lstProvID", "1")
         Assert.Equal("Salón Sky Lounge", s.Value("inpNombreAldoID"))
@@ -81,7 +83,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub Registro01_FillsTheFieldsFromThePartnerPickedAndRegistersTheSupplier()
-        Dim s As New Site()
+        Dim s = Site.LoggedIn()
         s.Open("mod/prov/registro01.aspx")
         s.PostBack("mod/prov/registro01.aspx", "lstAliadoID", "", "lstAliadoID", "2")
         Assert.Equal("Turismo Andino", s.Value("inpProvNombreID"))

@@ -11,6 +11,7 @@ Public Class registro
     ''' rebind them or reset the selection.
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Session("_ses_UserLogin") <> True Then Response.Redirect("~/account/login.aspx")
         If IsPostBack Then Return
         Call Carga_Variables()
 
@@ -94,7 +95,7 @@ Public Class registro
                 If CDbl(Me.lstProvID.SelectedValue) > 0 Then
                     objSubIndex = CInt(Me.lstProvID.SelectedValue)
                     dtt = objRequest.ListarProveedor(False, False, objSubIndex)
-                    If dtt.Rows.Count > 0 Then
+                    If dtt IsNot Nothing AndAlso dtt.Rows.Count > 0 Then
                         ' Columns are read by position (1 name, 2 business name, 3 tax id, 6
                         ' address, 7 and 8 emails, 10 phone, 13 mobile), so changing the column
                         ' order fills the wrong fields.

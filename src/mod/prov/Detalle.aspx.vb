@@ -5,6 +5,7 @@ Public Class Detalle
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Session("_ses_UserLogin") <> True Then Response.Redirect("~/account/login.aspx")
         If IsPostBack Then Return
         Call CargaVariables()
 

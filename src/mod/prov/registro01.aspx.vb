@@ -8,6 +8,7 @@ Public Class registro1
     Dim objFnt As New funciones()
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Session("_ses_UserLogin") <> True Then Response.Redirect("~/account/login.aspx")
         If IsPostBack Then
         Else
             Carga_Variables()
@@ -73,7 +74,7 @@ Public Class registro1
                 intAliadoID = CInt(lstAliadoID.SelectedValue)
                 dtListadoAliado = objRequest.ListarAliados(False, 0, False, intAliadoID)
 
-                If dtListadoAliado.Rows.Count > 0 Then
+                If dtListadoAliado IsNot Nothing AndAlso dtListadoAliado.Rows.Count > 0 Then
 
                     stProvNombre = dtListadoAliado.Rows(0).Item(1).ToString
                     strProvRazonSocial = dtListadoAliado.Rows(0).Item(2).ToString

@@ -11,6 +11,7 @@ Public Class detalle_solicitud
     Dim objFnt As New funciones
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Session("_ses_UserLogin") <> True Then Response.Redirect("~/account/login.aspx")
         If Page.IsPostBack = False Then
             Carga_Variables()
         End If

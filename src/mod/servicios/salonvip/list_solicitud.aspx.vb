@@ -7,6 +7,7 @@ Public Class list_solicitud
     Dim objFnt As New funciones
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Session("_ses_UserLogin") <> True Then Response.Redirect("~/account/login.aspx")
         ' Bind only on first load; postbacks rebuild the grid from ViewState, which RowCommand
         ' relies on to read cell values.
         If IsPostBack = False Then

@@ -7,6 +7,7 @@ Public Class detalle_servicio
     Dim objFnt As New funciones
 
     Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
+        If Session("_ses_UserLogin") <> True Then Response.Redirect("~/account/login.aspx")
         If IsPostBack Then Return
         Carga_Variables()
     End Sub

@@ -8,6 +8,7 @@ Public Class list_serv
     Dim objFnt As New funciones
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Session("_ses_UserLogin") <> True Then Response.Redirect("~/account/login.aspx")
         ' Postbacks skip rebinding; row commands read cell text kept in view state.
         If IsPostBack Then
             Exit Sub
