@@ -75,7 +75,7 @@ Public Class registro
         Dim Rif As String = Nothing
         Dim RazonSocial As String = Nothing
         Dim NombreComercial As String = Nothing
-        Dim Id As Integer
+        Dim intIndex As Integer
         Dim objVariable As String = Nothing
         Dim DirecFiscal As String = Nothing
         Dim Email1 As String = Nothing
@@ -84,17 +84,17 @@ Public Class registro
         Dim Prop As String = Nothing
         Dim Cel As String = Nothing
         Dim BuscarAliados As String = Nothing
-        Id = Me.lstProvID.SelectedIndex
-        Dim objSubIndex As Integer = 0
+        intIndex = Me.lstProvID.SelectedIndex
+        Dim intIdProveedor As Integer = 0
         Dim dtt As DataTable = Nothing
         Dim dtt_1 As DataTable = Nothing
 
-        If IsNumeric(Id) Then
-            If Id > 0 Then
+        If IsNumeric(intIndex) Then
+            If intIndex > 0 Then
                 ' SelectedValue holds the Id_Proveedor; only a positive id is looked up.
                 If CDbl(Me.lstProvID.SelectedValue) > 0 Then
-                    objSubIndex = CInt(Me.lstProvID.SelectedValue)
-                    dtt = objRequest.ListarProveedor(False, False, objSubIndex)
+                    intIdProveedor = CInt(Me.lstProvID.SelectedValue)
+                    dtt = objRequest.ListarProveedor(False, False, intIdProveedor)
                     If dtt IsNot Nothing AndAlso dtt.Rows.Count > 0 Then
                         ' Columns are read by position (1 name, 2 business name, 3 tax id, 6
                         ' address, 7 and 8 emails, 10 phone, 13 mobile), so changing the column

@@ -26,12 +26,12 @@ Public Class list_solicitud
     End Sub
 
     Sub Cargar_Solicitudes()
-        Dim dtListapersona As DataTable = Nothing
-        dtListapersona = objRequest.Listar_SolicitudesServicios(0, 1, 0, 0)
+        Dim dtListaSolicitudes As DataTable = Nothing
+        dtListaSolicitudes = objRequest.Listar_SolicitudesServicios(0, 1, 0, 0)
         ' Nothing means the load failed, while zero rows means there are no requests.
-        If (dtListapersona IsNot Nothing) Then
-            If dtListapersona.Rows.Count > 0 Then
-                grvListSolicitudID.DataSource = dtListapersona
+        If (dtListaSolicitudes IsNot Nothing) Then
+            If dtListaSolicitudes.Rows.Count > 0 Then
+                grvListSolicitudID.DataSource = dtListaSolicitudes
                 grvListSolicitudID.DataBind()
                 grvListSolicitudID.UseAccessibleHeader = True
                 ' HeaderRow exists only after DataBind with rows, so this must follow it;
@@ -47,13 +47,13 @@ Public Class list_solicitud
 
     Protected Sub grvListSolicitudID_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs)
         Dim intIndex As Integer = 0
-        Dim intIdPersona As Integer = 0
+        Dim intIdSolicitud As Integer = 0
         If e.CommandName = "verSolicitud" Then
             intIndex = System.Convert.ToInt32(e.CommandArgument)
             ' The first cell must hold an integer id, or CInt throws.
-            intIdPersona = CInt(grvListSolicitudID.Rows(intIndex).Cells(0).Text)
-            If intIdPersona > 0 Then
-                Response.Redirect("~/mod/servicios/salonvip/detalle_solicitud.aspx?is=" & intIdPersona)
+            intIdSolicitud = CInt(grvListSolicitudID.Rows(intIndex).Cells(0).Text)
+            If intIdSolicitud > 0 Then
+                Response.Redirect("~/mod/servicios/salonvip/detalle_solicitud.aspx?is=" & intIdSolicitud)
             End If
             ' Redirect ends the response, so this runs only when the id is zero or negative.
             Cargar_Solicitudes()

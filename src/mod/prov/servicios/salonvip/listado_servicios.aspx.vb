@@ -22,10 +22,10 @@ Public Class list_serv
 
     Sub FillAlerts(ByVal intTipoAlert As Integer, ByVal strMensaje As String, Optional ByVal intModulo As Integer = 0)
         Dim objControlCollection As ControlCollection = plhAlertListSolctdID.Controls
-        Dim objLiberal As New Literal
+        Dim objLiteral As New Literal
 
-        objLiberal.Text = objFnt.Alerts(intTipoAlert, strMensaje)
-        objControlCollection.Add(objLiberal)
+        objLiteral.Text = objFnt.Alerts(intTipoAlert, strMensaje)
+        objControlCollection.Add(objLiteral)
         plhAlertListSolctdID.Visible = True
     End Sub
 
