@@ -134,7 +134,6 @@ Public Class request
 
         Dim response As Integer = 0
         Dim dt As New SqlCommand("sp_RegistroSolicitud_SalonVip")
-        Dim param As New SqlParameter
         Try
             dt.CommandType = CommandType.StoredProcedure
             dt.Connection = New SqlConnection("Data Source=dbserver.example;Initial Catalog=VipLoungeAdm;User ID=<db-user>;Password=<db-password>")
@@ -285,7 +284,6 @@ Public Class request
 
         Dim response As Integer = 0
         Dim dt As New SqlCommand("sp_ActualizarSolicitud_SV")
-        Dim param As New SqlParameter
         Try
             dt.CommandType = CommandType.StoredProcedure
             dt.Connection = New SqlConnection("Data Source=dbserver.example;Initial Catalog=VipLoungeAdm;User ID=<db-user>;Password=<db-password>")
@@ -335,7 +333,6 @@ Public Class request
 
         Dim response As Integer = 0
         Dim dt As New SqlCommand("sp_ActualizarUsoSalonVip")
-        Dim param As New SqlParameter
         Try
             dt.CommandType = CommandType.StoredProcedure
             dt.Connection = New SqlConnection("Data Source=dbserver.example;Initial Catalog=VipLoungeAdm;User ID=<db-user>;Password=<db-password>")
@@ -388,7 +385,6 @@ Public Class request
 
         Dim response As Integer = -1
         Dim dt As New SqlCommand("sp_EnviarCorreo")
-        Dim param As New SqlParameter
         Try
             dt.CommandType = CommandType.StoredProcedure
             dt.Connection = New SqlConnection("Data Source=dbserver.example;Initial Catalog=VipLoungeAdm;User ID=<db-user>;Password=<db-password>")

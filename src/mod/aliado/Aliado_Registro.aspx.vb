@@ -72,22 +72,10 @@ Public Class registro
 
 
     Sub InfoAliado_Existente()
-        Dim Rif As String = Nothing
-        Dim RazonSocial As String = Nothing
-        Dim NombreComercial As String = Nothing
         Dim intIndex As Integer
-        Dim objVariable As String = Nothing
-        Dim DirecFiscal As String = Nothing
-        Dim Email1 As String = Nothing
-        Dim Email As String = Nothing
-        Dim Telef As String = Nothing
-        Dim Prop As String = Nothing
-        Dim Cel As String = Nothing
-        Dim BuscarAliados As String = Nothing
         intIndex = Me.lstProvID.SelectedIndex
         Dim intIdProveedor As Integer = 0
         Dim dtt As DataTable = Nothing
-        Dim dtt_1 As DataTable = Nothing
 
         If IsNumeric(intIndex) Then
             If intIndex > 0 Then

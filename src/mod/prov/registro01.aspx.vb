@@ -54,7 +54,6 @@ Public Class registro1
         Dim intAliadoID As Integer = 0
         Dim stProvNombre As String = Nothing
         Dim strProvRazonSocial As String = Nothing
-        Dim stProvCampo3 As String = Nothing
         Dim stProvRif As String = Nothing
 
         Dim stProvCorreo1 As String = Nothing
@@ -78,7 +77,6 @@ Public Class registro1
 
                     stProvNombre = dtListadoAliado.Rows(0).Item(1).ToString
                     strProvRazonSocial = dtListadoAliado.Rows(0).Item(2).ToString
-                    stProvCampo3 = dtListadoAliado.Rows(0).Item(3).ToString
 
                     stProvRif = dtListadoAliado.Rows(0).Item(3).ToString
 

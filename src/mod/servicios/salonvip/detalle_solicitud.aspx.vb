@@ -33,7 +33,6 @@ Public Class detalle_solicitud
         Dim dtSolctdServ As DataTable = Nothing
 
         Dim sbFill As New StringBuilder()
-        Dim intCant As Integer = 0
 
         Dim strNomPax As String = Nothing
         Dim strEmail As String = Nothing
@@ -74,7 +73,6 @@ Public Class detalle_solicitud
                     strCelular = Server.HtmlEncode(row(40).ToString())
 
                     sbFill.Append("<div class='icon-box style7 border-bottom'><i class='soap-icon-user yellow-bg'></i><div class='description'><h4 class='box-title'><a href='#'>" + strNomPax + "</a></h4><div class='second-row'><div class='time'><div class='take-off col-sm-4' style='border-right: 1px solid #f5f5f5;display: inline-table'><div><span class='skin-color'>Correo</span><br>" + strEmail + "</div></div><div class='take-off col-sm-4' style='border-right: 1px solid #f5f5f5;display: inline-table'><div><span class='skin-color'>Teléfono</span><br>" + strTelf + "</div></div><div class='take-off col-sm-4' style='border-right: 1px solid #f5f5f5;display: inline-table'><div><span class='skin-color'>Celular</span><br>" + strCelular + "</div></div></div></div></div></div>")
-                    intCant += 1
                 Next
                 Me.plhPaxID.Controls.Add(New Literal() With {.Text = sbFill.ToString()})
 
@@ -92,7 +90,7 @@ Public Class detalle_solicitud
         Dim dtSolcitud As DataTable = Nothing, strFSServ As String = Nothing, strNomPax As String = Nothing, strEmailPax As String = Nothing
         Dim intUpdSolcitud As Integer = 0
         Dim strHtmlMsg As String = Nothing, strFoot As String = Nothing, strMsg As String = Nothing, strBody As String = Nothing
-        Dim strReceiver As String = Nothing, strSender As String = Nothing, strCC As String = Nothing, strSubject As String = Nothing
+        Dim strSender As String = Nothing, strCC As String = Nothing, strSubject As String = Nothing
 
         _idReq = Request.QueryString("is")
         _usrID = Session("_ses_UserId").ToString()

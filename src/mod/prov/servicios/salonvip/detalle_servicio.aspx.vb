@@ -18,13 +18,9 @@ Public Class detalle_servicio
     End Sub
 
     Public Sub FillAlerts(intTipoAlert As Integer, strMensaje As String, Optional intModulo As Integer = 0)
-        Dim ctrl As Control = Nothing
-        Dim ltr As Literal = Nothing
-
-        ctrl = plhAlertDetlID
         Dim alrt As New Literal()
         alrt.Text = objFnt.Alerts(intTipoAlert, strMensaje)
-        ctrl.Controls.Add(alrt)
+        plhAlertDetlID.Controls.Add(alrt)
 
         plhAlertDetlID.Visible = True
 
@@ -35,7 +31,6 @@ Public Class detalle_servicio
         Dim Id_solicitud As String = Nothing
         Dim tablaPax As DataTable = Nothing
         Dim nomPx As String = Nothing : Dim emailPx As String = Nothing : Dim phoneHomPx As String = Nothing : Dim phoneCellPx As String = Nothing
-        Dim iCount As Integer = 0
         Dim PaxHTML As New System.Text.StringBuilder
 
         Id_solicitud = Request.QueryString("is").ToString
@@ -77,15 +72,11 @@ Public Class detalle_servicio
                     phoneCellPx = Server.HtmlEncode(row(40).ToString)
 
                     PaxHTML.Append("<div class='icon-box style7 border-bottom'><i class='soap-icon-user yellow-bg'></i><div class='description'><h4 class='box-title'><a href='#'>" & nomPx & "</a></h4><div class='second-row'><div class='time'><div class='take-off col-sm-4' style='border-right: 1px solid #f5f5f5;display: inline-table'><div><span class='skin-color'>Correo</span><br>" & emailPx & "</div></div><div class='take-off col-sm-4' style='border-right: 1px solid #f5f5f5;display: inline-table'><div><span class='skin-color'>Teléfono</span><br>" & phoneHomPx & "</div></div><div class='take-off col-sm-4' style='border-right: 1px solid #f5f5f5;display: inline-table'><div><span class='skin-color'>Celular</span><br>" & phoneCellPx & "</div></div></div></div></div></div>")
-                    iCount = iCount + 1
                 Next
 
-                Dim ctrl As Control = Nothing
-                Dim ltr As Literal = Nothing
-                ctrl = plhPaxID
                 Dim paxT As New Literal
                 paxT.Text = PaxHTML.ToString
-                ctrl.Controls.Add(paxT)
+                plhPaxID.Controls.Add(paxT)
 
             End If
         End If
@@ -93,14 +84,6 @@ Public Class detalle_servicio
 
     Private Sub btnConfirmarID_ServerClick(sender As Object, e As EventArgs) Handles btnConfirmarID.ServerClick
         Dim Id_solicitud As String = Nothing, UserId As String = Nothing
-        Dim dtReponse As DataTable = Nothing
-        Dim solicitante As String = Nothing, fecSolServ As String = Nothing, idSolicEmp As String = Nothing, idTipoServServ As String = Nothing, nomAliadoReg As String = Nothing, prSolServ As String = Nothing, staSolServ As String = Nothing, tipoServDet As String = Nothing, srvServ As String = Nothing, padreFamSerDet As String = Nothing, nhDetSerDet As String = Nothing, cntDetSerDet As String = Nothing, horaLlegDetSerDet As String = Nothing, horaSalDetSerDet As String = Nothing, nomEstSer As String = Nothing, idDetSol As String = Nothing, nomTpFam As String = Nothing, nombre_aliado_regional As String = Nothing, cantidad As String = Nothing, Forma_Pago_Format As String = Nothing
-        Dim iCount As Integer = 0, nuevoDetSol As Integer = 0, idLocacDetSol As Integer = 0, numHerDetSol As Integer = 0, estadoTrabCuad As Integer = -1
-        Dim nomCual As String = Nothing, nomEstDetSol As String = Nothing, nomEstCuad As String = Nothing, cometDetSol As String = Nothing
-        Dim colorCual As String = Nothing, colorEstDetSol As String = Nothing, colorEstCuad As String = Nothing
-        Dim preview As String = Nothing
-        Dim imgUser As String = Nothing
-        Dim srvProvSeg As String = Nothing
 
         Id_solicitud = Request.QueryString("is")
         UserId = Session("_ses_UserId").ToString
@@ -119,14 +102,6 @@ Public Class detalle_servicio
 
     Private Sub btnConfUsadoID_ServerClick(sender As Object, e As EventArgs) Handles btnConfUsadoID.ServerClick
         Dim Id_solicitud As String = Nothing, UserId As String = Nothing
-        Dim dtReponse As DataTable = Nothing
-        Dim solicitante As String = Nothing, fecSolServ As String = Nothing, idSolicEmp As String = Nothing, idTipoServServ As String = Nothing, nomAliadoReg As String = Nothing, prSolServ As String = Nothing, staSolServ As String = Nothing, tipoServDet As String = Nothing, srvServ As String = Nothing, padreFamSerDet As String = Nothing, nhDetSerDet As String = Nothing, cntDetSerDet As String = Nothing, horaLlegDetSerDet As String = Nothing, horaSalDetSerDet As String = Nothing, nomEstSer As String = Nothing, idDetSol As String = Nothing, nomTpFam As String = Nothing, nombre_aliado_regional As String = Nothing, cantidad As String = Nothing, Forma_Pago_Format As String = Nothing
-        Dim iCount As Integer = 0, nuevoDetSol As Integer = 0, idLocacDetSol As Integer = 0, numHerDetSol As Integer = 0, estadoTrabCuad As Integer = -1
-        Dim nomCual As String = Nothing, nomEstDetSol As String = Nothing, nomEstCuad As String = Nothing, cometDetSol As String = Nothing
-        Dim colorCual As String = Nothing, colorEstDetSol As String = Nothing, colorEstCuad As String = Nothing
-        Dim preview As String = Nothing
-        Dim imgUser As String = Nothing
-        Dim srvProvSeg As String = Nothing
 
         Id_solicitud = Request.QueryString("is")
         UserId = Session("_ses_UserId").ToString
