@@ -28,7 +28,7 @@ Public Class registro
 
     Sub Listar_Proveedor()
         Dim dtt As DataTable = Nothing
-        dtt = objRequest.ListarProveedor(CBool(False), CBool(True), 0)
+        dtt = objRequest.ListarProveedor(False, True, 0)
         If dtt Is Nothing Then
             Return
         End If
