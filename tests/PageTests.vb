@@ -1,5 +1,5 @@
 ''' <summary>
-''' Each page's job through the started site, as a user does it: open, pick, click, post back.
+''' What each page does through the started site, as a user does it: open, pick, click, post back.
 ''' </summary>
 Public Class PageTests
 
